@@ -16,6 +16,7 @@ Namespace weltarex_private
         Public Sub New()
             MyBase.New
             Me.Url = "http://webservice.weltarex.com/weltarex_private.asmx"
+            If Not System.Configuration.ConfigurationManager.AppSettings("DIUS25_Test.weltarex_private.IndexDeliver") Is Nothing Then Me.Url = System.Configuration.ConfigurationManager.AppSettings("DIUS25_Test.weltarex_private.IndexDeliver")
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://library.weltarex.com/ws/AddUser", RequestNamespace:="http://library.weltarex.com/ws/", ResponseNamespace:="http://library.weltarex.com/ws/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _

@@ -17,6 +17,7 @@ Namespace com.weltarex.webservice
         Public Sub New()
             MyBase.New
             Me.Url = "http://webservice.weltarex.com/basic.asmx"
+            If Not System.Configuration.ConfigurationManager.AppSettings("DIUS25_Test.com.weltarex.webservice.WELTAREX_Data_Service") Is Nothing Then Me.Url = System.Configuration.ConfigurationManager.AppSettings("DIUS25_Test.com.weltarex.webservice.WELTAREX_Data_Service")
         End Sub
 
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://webservice.weltarex.com/GetCurrentValues", RequestNamespace:="http://webservice.weltarex.com/", ResponseNamespace:="http://webservice.weltarex.com/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
