@@ -26,6 +26,7 @@ Public Class SignUp
             Dim basekey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser
             Dim newkey As Microsoft.Win32.RegistryKey = basekey.OpenSubKey("WELTAREX_Index_Service")
             username = newkey.GetValue("UN")
+            newkey.Close()
         Catch ex As System.Exception
             ' Do Nothing
         End Try
@@ -167,6 +168,7 @@ Public Class SignUp
                 Dim newkey As Microsoft.Win32.RegistryKey = basekey.CreateSubKey("WELTAREX_Index_Service")
                 newkey.SetValue("UN", uparray(0))
                 newkey.SetValue("PW", uparray(1))
+                newkey.Close()
                 Me.Close()
             End If
         Catch ex As System.Exception
