@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Runs a step of the form and closes each message box it opens, giving back their texts
