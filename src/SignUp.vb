@@ -35,13 +35,13 @@ Public Class SignUp
             "If you would like to further evaluate this service, please call (800) 555-0199" & vbCr & _
             "and ask about our Daily Update Index Service.", MsgBoxStyle.Information, "WELTAREX Index Update Service")
         End If
-        Dim smarty As New com.weltarex.webservice.WELTAREX_Data_Service
+        Dim dataservice As New com.weltarex.webservice.WELTAREX_Data_Service
         Dim demodeliver As New weltarex_private.IndexDeliver
         Dim indexlist() As String
         Dim o As Object
         Dim sessionid As String
         Try
-            sessionid = smarty.startsession("Demo Program", "DEMO_PASSWORD")
+            sessionid = dataservice.startsession("Demo Program", "DEMO_PASSWORD")
             If sessionid = "0" Then
                 MsgBox("Error: Software no longer supported. New versions available at http://www.weltarex.example", MsgBoxStyle.Information, "WELTAREX Index Update Service")
                 Exit Sub
@@ -51,7 +51,7 @@ Public Class SignUp
             For Each o In indexlist
                 CheckedListBox1.Items.Add(o)
             Next
-            If System.Convert.ToInt16(smarty.endsession(sessionid)) <> 1 Then
+            If System.Convert.ToInt16(dataservice.endsession(sessionid)) <> 1 Then
                 MsgBox("Error: Session may be locked" & vbCrLf & "Please contat WELTAREX Associates for further details", MsgBoxStyle.Information, "WELTAREX Index Update Service")
             End If
         Catch ex As System.Exception
