@@ -51,7 +51,7 @@ Public Class SignUp
             For Each o In indexlist
                 CheckedListBox1.Items.Add(o)
             Next
-            If System.Convert.ToInt16(dataservice.endsession(sessionid)) <> 1 Then
+            If dataservice.endsession(sessionid) <> 1 Then
                 MsgBox("Error: Session may be locked" & vbCrLf & "Please contat WELTAREX Associates for further details", MsgBoxStyle.Information, "WELTAREX Index Update Service")
             End If
         Catch ex As System.Exception
@@ -62,7 +62,7 @@ Public Class SignUp
         Dim state() As String = Split(states, ", ")
         Dim s As String
         For Each s In state
-            txt_state.Items.Add((s))
+            txt_state.Items.Add(s)
         Next s
         txt_state.Text = ""
 
