@@ -23,8 +23,7 @@ Public Class SignUp
     Private Sub SignUp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim username As String = ""
         Try
-            Dim basekey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser
-            Dim newkey As Microsoft.Win32.RegistryKey = basekey.OpenSubKey("WELTAREX_Index_Service")
+            Dim newkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("WELTAREX_Index_Service")
             username = newkey.GetValue("UN")
             newkey.Close()
         Catch ex As System.Exception
@@ -164,8 +163,7 @@ Public Class SignUp
             Else
                 MsgBox("Your Account Has Been Created." & vbCrLf & "Please write down your username and password for your records." & vbCrLf & "Username: " & uparray(0) & vbCrLf & "Password: " & uparray(1), MsgBoxStyle.Information, "WELTAREX Index Update Service")
                 btn_signup.Enabled = False
-                Dim basekey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser
-                Dim newkey As Microsoft.Win32.RegistryKey = basekey.CreateSubKey("WELTAREX_Index_Service")
+                Dim newkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("WELTAREX_Index_Service")
                 newkey.SetValue("UN", uparray(0))
                 newkey.SetValue("PW", uparray(1))
                 newkey.Close()
